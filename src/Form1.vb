@@ -1,0 +1,966 @@
+Option Compare Text
+
+''' <summary>
+''' Main viewer window. It holds the zoom, selection and coordinate-mapping state, and passes the
+''' selected box to the copy and edit commands.
+''' </summary>
+Public Class Form1
+    Dim NowFile As String                                   'ファイル名
+    Dim Ax As Bitmap                                        '表示用
+    Dim Zm As Single                                        'ズーム率
+    Dim Mj As String()                                      '一次元データ
+    ''' <summary>
+    ''' Unzoomed picture size in pixels. The PictureBox is sized to this times Zm, e.g. 800 x 600 at
+    ''' Zm 1.5 gives 1200 x 900.
+    ''' </summary>
+    Dim HyWidth As Integer
+    Dim HyHeight As Integer
+    ''' <summary>
+    ''' Pixels per drawing unit on each axis. RdX and RdY multiply by these, and RdX2 and RdY2
+    ''' divide by them.
+    ''' </summary>
+    Dim Xper As Single
+    Dim Yper As Single
+    ''' <summary>
+    ''' Selection box in drawing units. MouseDown keeps SxM &lt;= ExM and, because Y is flipped, SyM
+    ''' &gt;= EyM while Yper is positive. GetLineText rejects any box that breaks this.
+    ''' </summary>
+    Dim SxM As Integer                                      '文字リストボックス用範囲指定（XS)
+    Dim SyM As Integer                                      '文字リストボックス用範囲指定（YS)
+    Dim ExM As Integer                                      '文字リストボックス用範囲指定（X2)
+    Dim EyM As Integer                                      '文字リストボックス用範囲指定（Y2)
+    Dim Flm(8) As ToolStripMenuItem
+
+    ''' <summary>
+    ''' Degrees times this gives radians, e.g. 90 * Pit is about 1.5708.
+    ''' </summary>
+    Const Pit As Single = 0.017453292F                      'パイ/180
+
+    Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+
+        'ダンプ／設定項目の保存
+        SaveData2()
+
+    End Sub
+
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Dim ChVal() As String
+
+        '変数の初期化、設定値の読込
+        NoLayer = New ArrayList
+        ' Zm is a plain factor where 1 means 100 %, not a percentage; Bait converts from percent.
+        Zm = 1
+        ' Index n must hold item Fn, because the filter click handler takes the digit from the
+        ' item name and uses it as the index.
+        Flm(0) = F0 : Flm(1) = F1 : Flm(2) = F2 : Flm(3) = F3 : Flm(4) = F4 : Flm(5) = F5 : Flm(6) = F6 : Flm(7) = F7 : Flm(8) = F8
+        ' These run before Fld, Flv and Vk are read below.
+        LoadData()
+        LoadData2()
+        CheckKey()
+        ' Fld must be 0 to 8 here or this throws.
+        Flm(Fld).Checked = True
+
+        '初期設定
+        Panel1.ContextMenuStrip = ContextMenuStrip1
+        テキストの取り出しToolStripMenuItem.Enabled = False
+        KopiToolStripMenuItem.Enabled = False
+        ToolStripMenuItem1.Enabled = False
+        レイヤー表示設定ToolStripMenuItem.Enabled = False
+        データ確認ToolStripMenuItem.Enabled = False
+        ToolStripMenuItem6.Enabled = False
+        Me.Text = "DfClipView Ver" & Ver
+        ' Any Vk other than "o" is trial mode. Both copy commands check the same value and lock
+        ' themselves after one use.
+        If Vk <> "o" Then
+            Me.Text = Me.Text & " （試用制限あり）"
+        End If
+
+        For ch = 0 To 8
+            ' Each Flv entry is tab separated and needs at least 8 fields; field 7 is the menu
+            ' caption.
+            ChVal = Flv(ch).Split(vbTab)
+            Flm(ch).Text = ChVal(7)
+        Next
+
+        ToolStripStatusLabel3.Text = "拡大率:" & Format(Zm * 100, "##0.0") & " %"
+        ToolStripStatusLabel6.Text = "フィルタ種別:" & Flm(Fld).Text
+
+        '座標データ（検索用)初期化
+        LineXM2 = New ArrayList
+        LineYM2 = New ArrayList
+        NoBlk = New ArrayList
+        TexM2 = New ArrayList
+
+    End Sub
+
+    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.SizeChanged
+        'ドロップされた瞬間にパネルの大きさを変更する
+        Panel1.Width = Me.Width - 8
+        Panel1.Height = Me.Height - 50
+
+    End Sub
+
+    Private Sub Panel1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Panel1.DragDrop
+
+        'ドロップされたファイル名を取得する
+        Dim FileNames = e.Data.GetData(DataFormats.FileDrop)
+        ' Only the first dropped file is opened; the rest are ignored.
+        Dim FileName As String = FileNames(0)
+
+        '拡張子がdxf以外は反応しない
+        If System.IO.Path.GetExtension(FileName) <> ".dxf" Then
+            Exit Sub
+        End If
+
+        'ファイル名の変更
+        Me.Text = System.IO.Path.GetFileName(FileName)
+        NowFile = FileName
+
+        'dxfファイルの読込
+        ReadDxf(FileName)
+
+    End Sub
+
+    Private Sub Panel1_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Panel1.DragEnter
+
+        'ファイルがドラッグされている場合、訂正する
+        If e.Data.GetDataPresent(DataFormats.FileDrop) Then
+            e.Effect = DragDropEffects.Copy
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Bound to the form's wheel event. Ctrl zooms in 0.05 steps within 0.1 to 5, Shift scrolls
+    ''' sideways and Alt scrolls up and down. Errors are swallowed, so a failed step leaves the view
+    ''' as it was.
+    ''' </summary>
+    Private Sub Panel1_MouseWheel(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseWheel
+
+        'ズーム＆スクロール
+        Dim XS As Single                                    '動かす方向
+        Dim YS As Single                                    '動かす方向
+        Dim X As Single                                     'スクロールバーのＸ値
+        Dim Y As Single                                     'スクロールバーのＹ値
+        Dim DXWd As Integer
+        Dim DYHe As Integer
+        Dim Zms As Single
+        Try
+
+            '画像が読み込まれていない場合終了
+            If PictureBox1.Image Is Nothing Then
+                Exit Sub
+            End If
+
+            ' Delta is the raw wheel amount, usually 120 per notch, and is used directly as a
+            ' pixel offset when scrolling.
+            XS = e.Delta
+            ' AutoScrollPosition reads back negative but is set with positive values, so the
+            ' reading is negated.
+            X = 0 - Panel1.AutoScrollPosition.X
+            Y = 0 - Panel1.AutoScrollPosition.Y
+
+            If (Control.ModifierKeys And Keys.Control) = Keys.Control Then
+                'Ctrlキーが押された時  拡大・縮小を行う
+
+                '現在のスクロールバーのパーセンテージ
+                X = X / PictureBox1.Width
+                Y = Y / PictureBox1.Height
+
+                'かけ算をする倍率
+                If XS < 0 Then
+                    ' The step is added, not multiplied: 1.00 becomes 0.95 or 1.05.
+                    Zms = Zm - 0.05
+                Else
+                    Zms = Zm + 0.05
+                End If
+                If Zms < 0.1 Then
+                    Zms = 0.1
+                End If
+                If Zms > 5 Then
+                    Zms = 5
+                End If
+
+                DXWd = HyWidth * Zms                        'PictureBox1のＷｉｄｔｈ
+                DYHe = HyHeight * Zms                       'PictureBox1のＨｅｉｇｈｔ
+
+                '大きくし過ぎない
+                If DXWd > 10000 OrElse DYHe > 10000 Then
+                    Exit Sub
+                End If
+
+                'ズーム
+                With PictureBox1
+                    .Width = DXWd
+                    .Height = DYHe
+                End With
+                Panel1.AutoScrollPosition = New Point(PictureBox1.Width * X, PictureBox1.Height * Y)
+
+                ' Zm is updated only after the resize succeeds, because the mouse-to-drawing
+                ' mapping divides by it.
+                Zm = Zms
+                ToolStripStatusLabel3.Text = "拡大率:" & Format(Zm * 100, "##0.0") & " %"
+
+            ElseIf (Control.ModifierKeys And Keys.Shift) = Keys.Shift Then
+                'Shiftキーが押された時 横スクロール
+                X = X + XS
+                ' Wheel up (positive Delta) moves right here but up in the Alt branch below.
+                Panel1.AutoScrollPosition = New Point(X, Y)
+
+            ElseIf (Control.ModifierKeys And Keys.Alt) = Keys.Alt Then
+                'altキーが押された時 縦スクロール
+                Y = Y - XS
+                Panel1.AutoScrollPosition = New Point(X, Y)
+
+            End If
+
+        Catch et As Exception
+
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Zooms to a fixed percentage, e.g. 150 sets Zm to 1.5. Unlike the wheel path, it keeps the
+    ''' raw scroll offset and does not clamp to 0.1 to 5.
+    ''' </summary>
+    Private Sub Bait(ByVal Zms As Single)
+        Dim DXWd As Integer
+        Dim DYHe As Integer
+
+        'ズーム＆スクロール
+        Try
+
+            '画像が読み込まれていない場合終了
+            If PictureBox1.Image Is Nothing Then
+                Exit Sub
+            End If
+
+            DXWd = HyWidth * Zms / 100
+            DYHe = HyHeight * Zms / 100
+
+            '大きくし過ぎない
+            If DXWd > 10000 OrElse DYHe > 10000 Then
+                Exit Sub
+            End If
+
+            'ズーム
+            With PictureBox1
+                .Width = DXWd
+                .Height = DYHe
+            End With
+
+            Zm = Zms / 100
+            ToolStripStatusLabel3.Text = "拡大率:" & Format(Zm * 100, "##0.0") & " %"
+
+        Catch et As Exception
+
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Last selection rectangle in picture pixels: left, top, width, height.
+    ''' </summary>
+    Dim Sl(3) As Integer
+    ''' <summary>
+    ''' Set once a drag starts; MouseMove then redraws the rectangle.
+    ''' </summary>
+    Dim Slf As Boolean
+
+    ''' <summary>
+    ''' Runs its own loop while the left button is held, polling the cursor and pumping messages,
+    ''' instead of tracking MouseMove and MouseUp.
+    ''' </summary>
+    Private Sub PictureBox1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseDown
+
+        'キーボード取得時に２度取得がおきる
+        '範囲指定テキスト抽出
+
+        Dim wg As Integer
+        Dim Ck As Integer
+        Dim GaX As Integer
+        Dim GaY As Integer
+        Dim X1 As Integer
+        Dim X2 As Integer
+        Dim Y1 As Integer
+        Dim Y2 As Integer
+
+        'ズームボタンで移動
+        'スクロールbarのどの部分にマウスがあるかを表す(ZmX)
+        If (Control.MouseButtons And MouseButtons.Middle) = MouseButtons.Middle Then
+            With Panel1
+                GaX = .PointToClient(Cursor.Position).X
+                GaY = .PointToClient(Cursor.Position).Y
+                X1 = .Width / 2
+                Y1 = .Height / 2
+                X2 = 0 - .AutoScrollPosition.X + GaX - X1
+                Y2 = 0 - .AutoScrollPosition.Y + GaY - Y1
+                .AutoScrollPosition = New Point(X2, Y2)
+            End With
+            Exit Sub
+        End If
+
+        '右クリックは無視
+        If (Control.MouseButtons And MouseButtons.Left) <> MouseButtons.Left Then
+            Exit Sub
+        End If
+
+        '初期位置
+        GaX = PictureBox1.PointToClient(Cursor.Position).X
+        GaY = PictureBox1.PointToClient(Cursor.Position).Y
+
+        With PictureBox1.CreateGraphics()
+
+            Dim myPen As New Pen(Color.Red, 2)              'ペンを生成
+            myPen.DashStyle = Drawing2D.DashStyle.Solid     '実線
+
+            Do While (Control.MouseButtons And MouseButtons.Left) = MouseButtons.Left   '押している間
+
+                'スクロールbarのどの部分にマウスがあるかを表す
+                X1 = PictureBox1.PointToClient(Cursor.Position).X
+                Y1 = PictureBox1.PointToClient(Cursor.Position).Y
+
+                X2 = 0 - Panel1.AutoScrollPosition.X
+                Y2 = 0 - Panel1.AutoScrollPosition.Y
+
+                'Panel1領域外でマウスボタンを離していると、スクロールするコード
+                Ck = Panel1.PointToClient(Cursor.Position).X
+                wg = Panel1.PointToClient(Cursor.Position).Y
+                ' Outside the panel, the view scrolls by the distance the cursor is past the edge
+                ' on each pass, e.g. 30 px left of the panel scrolls 30 px left.
+                If Ck < 0 Then
+                    X2 = X2 + Ck
+                End If
+                If wg < 0 Then
+                    Y2 = Y2 + wg
+                End If
+                Ck = Ck - Panel1.Width
+                wg = wg - Panel1.Height
+                If Ck > 0 Then
+                    X2 = X2 + Ck
+                End If
+                If wg > 0 Then
+                    Y2 = Y2 + wg
+                End If
+
+                Panel1.AutoScrollPosition = New Point(X2, Y2)
+                ' Lets the scroll and paint messages run; without it the window stops updating
+                ' while the button is held.
+                Application.DoEvents()                      'マウスイベントの処理を待機
+
+                ' Zoomed pixels are divided by Zm before mapping to drawing units. The smaller
+                ' screen Y gives the larger drawing Y, which is why SyM ends up at or above EyM.
+                SxM = IIf(GaX < X1, RdX2(GaX / Zm), RdX2(X1 / Zm))
+                SyM = IIf(GaY < Y1, RdY2(GaY / Zm), RdY2(Y1 / Zm))
+                ExM = IIf(GaX > X1, RdX2(GaX / Zm), RdX2(X1 / Zm))
+                EyM = IIf(GaY > Y1, RdY2(GaY / Zm), RdY2(Y1 / Zm))
+
+                Sl(0) = IIf(GaX < X1, GaX, X1)                        '開始位置 X座標
+                Sl(1) = IIf(GaY < Y1, GaY, Y1)                       '開始位置 y座標
+                Sl(2) = Math.Abs((X1 - GaX))                  '幅
+                Sl(3) = Math.Abs((Y1 - GaY))                 '高さ
+                ' Refresh wipes the previous rectangle first, because drawing through
+                ' CreateGraphics is not kept when the control repaints.
+                PictureBox1.Refresh()
+                .DrawRectangle(myPen, Sl(0), Sl(1), Sl(2), Sl(3))
+
+                'tooltip
+                ToolTip1.SetToolTip(Me.PictureBox1, "選択範囲 X:" & Format(SxM, "####0") & " Y:" & Format(SyM, "####0") & " - X:" & Format(ExM, "####0") & " Y:" & Format(EyM, "####0"))
+                ToolTip1.Active = True
+
+                Slf = True
+            Loop
+
+            myPen.Dispose()
+            .Dispose()
+
+        End With
+
+    End Sub
+
+    Private Sub PictureBox1_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles PictureBox1.MouseMove
+
+        ' Divide by Zm first so the readout is in drawing units at every zoom.
+        ToolStripStatusLabel1.Text = "横位置:" & Format(RdX2(e.X / Zm), "####0")
+        ToolStripStatusLabel2.Text = "縦位置:" & Format(RdY2(e.Y / Zm), "####0")
+
+        If Slf = True Then
+            With PictureBox1.CreateGraphics()
+                Dim myPen As New Pen(Color.Red, 2)              'ペンを生成
+                myPen.DashStyle = Drawing2D.DashStyle.Solid     '実線
+                .DrawRectangle(myPen, Sl(0), Sl(1), Sl(2), Sl(3))
+            End With
+        End If
+
+    End Sub
+
+    'ＤＸＦデータのスクリーン座標化　-Zm乗の方も用意
+    Private Function RdX(ByVal DataI As String) As Single
+        ' Drawing to screen is x * Xper, and Y is flipped because screen Y grows downward. Val
+        ' reads only a leading number, so text that does not start with one gives 0.
+        Dim Rt As Single
+        Rt = Val(DataI) * Xper
+        Return Rt
+    End Function
+    Private Function RdX(ByVal DataI As Single) As Integer
+        Dim Rt As Integer
+        Rt = DataI * Xper
+        Return Rt
+    End Function
+    Private Function RdY(ByVal DataI As String) As Single
+        Dim Rt As Single
+        Rt = (WiHeight - Val(DataI)) * Yper
+        Return Rt
+    End Function
+    Private Function RdY(ByVal DataI As Single) As Integer
+        Dim Rt As Integer
+        Rt = (WiHeight - Val(DataI)) * Yper
+        Return Rt
+    End Function
+    'スクリーン座標化をＤＸＦデータ形式に-Zm乗の方も用意。
+    Private Function RdX2(ByVal DataI As Integer) As Single
+        Dim Rt As Single
+        Rt = DataI / Xper
+        Return Rt
+    End Function
+    Private Function RdY2(ByVal DataI As Integer) As Single
+        Dim Rt As Single
+        Rt = DataI / Yper
+        Dim Rt2 As Single
+        Rt2 = WiHeight - Rt
+        Return Rt2
+    End Function
+
+    'Radial方向のデータを使う(線種）
+    Private Function Rad(ByVal Lg As Single, ByVal St As Single) As Boolean
+        Dim RadAn As Single
+        RadAn = Math.Atan(Lg / St)
+        RadAn = RadAn / 3.14 * 180
+        If CosLm < RadAn Then
+            Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Copies the text inside the selection to the clipboard. In trial mode one copy disables both
+    ''' copy commands, file opening and file dropping until restart.
+    ''' </summary>
+    Private Sub テキストの取り出しToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles テキストの取り出しToolStripMenuItem.Click
+
+        '文字コピー　範囲指定でのコピーができるようにする
+
+        Dim Ret As String
+
+        'コピーする範囲が違っている場合配列は再構成される
+        Call GetLineText()
+        Ret = SortRu()
+        ' Clipboard.SetText rejects an empty string, so this exit has to stay ahead of it. An
+        ' empty result also leaves the trial lock unset.
+        If Ret = "" Then
+            Exit Sub
+        End If
+
+        'クリップボードに書き込む
+        Clipboard.SetText(Ret)
+
+        '試用制限
+        If Vk <> "o" Then
+            KopiToolStripMenuItem.Enabled = False
+            テキストの取り出しToolStripMenuItem.Enabled = False
+            ToolStripMenuItem4.Enabled = False
+            Panel1.AllowDrop = False
+            MsgBox("試用版はコピーコマンドが一度しか試用できません" & vbLf & "再度使用する際はアプリケーションを再起動する必要があります。", vbInformation, "使用制限")
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Opens the edit window for the selection. Fld and Flv are read again after it closes, so
+    ''' filter changes made there show in the menu.
+    ''' </summary>
+    Private Sub KopiToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles KopiToolStripMenuItem.Click
+
+        'テキストボックスのコピー（Kopi = Copy）
+
+        Dim ChVal() As String
+        Dim TextDrow As New TextDrow
+
+        Call GetLineText()
+
+        TextDrow.Text = "X:" & SxM.ToString & ",Y:" & SyM.ToString & "～X:" & ExM.ToString & ",Y:" & EyM.ToString & " の文字列"
+
+        TextDrow.ShowDialog()
+
+        'フィルタ名のコピー
+        For ch = 0 To 8
+            Flm(ch).Checked = False
+        Next
+        Flm(Fld).Checked = True
+        ToolStripStatusLabel6.Text = Flm(Fld).Text
+        For ch = 0 To 8
+            ChVal = Flv(ch).Split(vbTab)
+            Flm(ch).Text = ChVal(7)
+        Next
+
+        '試用制限
+        If Vk <> "o" Then
+            KopiToolStripMenuItem.Enabled = False
+            テキストの取り出しToolStripMenuItem.Enabled = False
+            ToolStripMenuItem4.Enabled = False
+            Panel1.AllowDrop = False
+            MsgBox("試用版はコピーコマンドが一度しか試用できません" & vbLf & "再度使用する際はアプリケーションを再起動する必要があります。", vbInformation, "使用制限")
+        End If
+
+    End Sub
+
+    'マウスによる文字列取得
+    Private Sub GetLineText()
+        ' Copies the records inside the selection into TexM2, LineXM2 and LineYM2; records are
+        ' vbCr separated. On an empty text list or an inverted or zero-size box it returns early,
+        ' and the previous results stay as they were.
+        Dim ChVal() As String
+        Dim Ck As Long
+
+        If TexM.Count = 0 Then
+            Exit Sub
+        End If
+
+        '逆の場合は例外処理
+        If (ExM - SxM) <= 0 Then
+            Exit Sub
+        End If
+        If (SyM - EyM) <= 0 Then
+            Exit Sub
+        End If
+
+        'クリア
+        TexM2 = New ArrayList
+        LineXM2 = New ArrayList
+        LineYM2 = New ArrayList
+
+        '文字列
+        For Ck = 0 To TexM.Count - 1
+            ChVal = TexM(Ck).Split(vbCr)
+            ' A text counts only if its insertion point (fields 3 and 5) lies inside the box,
+            ' edges included.
+            If Val(ChVal(3)) >= SxM AndAlso Val(ChVal(3)) <= ExM AndAlso Val(ChVal(5)) <= SyM AndAlso Val(ChVal(5)) >= EyM Then
+                TexM2.Add(TexM(Ck))
+            End If
+        Next
+
+        '横線
+        For Ck = 0 To LineXM.Count - 1
+            ChVal = LineXM(Ck).Split(vbCr)
+            ' Field 2 is the line's Y. The line is kept when its span from field 4 to field 6
+            ' overlaps the box horizontally, assuming field 4 is the smaller end.
+            If Val(ChVal(2)) <= SyM AndAlso Val(ChVal(2)) >= EyM AndAlso Val(ChVal(6)) >= SxM AndAlso Val(ChVal(4)) <= ExM Then
+                LineXM2.Add(LineXM(Ck))
+            End If
+        Next
+
+        '縦線
+        For Ck = 0 To LineYM.Count - 1
+            ChVal = LineYM(Ck).Split(vbCr)
+            ' Field 2 is the line's X. The line is kept when the span from field 4 to field 6
+            ' overlaps the box vertically, assuming field 4 is the lower end.
+            If Val(ChVal(2)) >= SxM AndAlso Val(ChVal(2)) <= ExM AndAlso Val(ChVal(4)) <= SyM AndAlso Val(ChVal(6)) >= EyM Then
+                LineYM2.Add(LineYM(Ck))
+            End If
+        Next
+
+    End Sub
+
+    ''' <summary>
+    ''' Disabled in Form1_Load, because NowFile has no value until a file is opened or dropped.
+    ''' </summary>
+    Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
+        '再描画
+        Call ReadDxf(NowFile)
+    End Sub
+
+    Private Sub レイヤー表示設定ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles レイヤー表示設定ToolStripMenuItem.Click
+        Dim Layer As New Layer
+        Layer.ShowDialog()
+        ' The file is read again so the new layer settings take effect.
+        Call ReadDxf(NowFile)
+    End Sub
+
+    Private Sub F1ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles F8.Click, F7.Click, F6.Click, F5.Click, F4.Click, F3.Click, F2.Click, F1.Click, F0.Click
+        '生成文必要種別のフィルタ設定
+        Dim Cm As String
+        Dim Num As Integer
+
+        '名称
+        Cm = CType(sender, ToolStripMenuItem).Name
+        ' "F3" becomes 3, so the menu item names must stay F0 to F8.
+        Num = Val(Replace(Cm, "F", ""))
+        For ch = 0 To 8
+            Flm(ch).Checked = False
+        Next
+        Flm(Num).Checked = True
+        Fld = Num
+
+        ToolStripStatusLabel6.Text = "フィルタ種別:" & Flm(Num).Text
+
+    End Sub
+
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click
+
+        'フィルタ設定
+
+        Dim ChVal() As String
+        Dim FilterSet As New FilterSet
+        ' The main window is hidden while the dialog is open and shown again after it closes.
+        Me.Visible = False
+        FilterSet.ShowDialog()
+        Me.Visible = True
+
+        'フィルタ名のコピー
+        For ch = 0 To 8
+            ChVal = Flv(ch).Split(vbTab)
+            Flm(ch).Text = ChVal(7)
+        Next
+
+    End Sub
+
+    Private Sub 設定ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 設定ToolStripMenuItem.Click
+        Dim Setting As New Setting
+        Me.Visible = False
+        Setting.ShowDialog()
+        Me.Visible = True
+    End Sub
+
+    '中心座標　線座標　半径　開始　終了　半径割合　固定長　固定幅　固定長　固定幅
+    Public Sub Jyusin(ByVal Dat As Single(), ByRef Ret As Single())
+
+        Dim BasX As Single                                  '（仮置き）原点用Xの座標
+        Dim BasY As Single                                  '（仮置き）原点用Yの座標
+        Dim NawX As Single                                  '中心原点用Xの座標
+        Dim NawY As Single                                  '中心原点用Yの座標
+        Dim RadX As Single                                  '回転後のＸ
+        Dim RadY As Single                                  '回転後のY
+        Dim RadR As Single                                  '回転後のR
+        Dim RadD As Single                                  '回転後の角度
+        Dim RadC As Single                                  '回転後の開始点の角度
+        Dim Tm As Single                                    '履歴
+
+        ReDim Ret(3)
+
+        '平行移動（中心座標）
+        BasY = IIf(Dat(1) > Dat(3), Dat(1), Dat(3))
+        BasX = IIf(Dat(1) > Dat(3), Dat(3), Dat(1))
+
+        'Ｙ方向
+        Select Case Dat(8)                                  '平行移動（中心座標）符号の設定
+            Case 2
+                If Dat(12) = 0 Then
+                    Ret(1) = BasY + Dat(10) / 2
+                    NawY = BasY
+                Else
+                    Ret(1) = (BasY + BasX) / 2 + Dat(10) / 2
+                    NawY = (BasY + BasX) / 2
+                End If
+            Case 3
+                Ret(1) = BasY
+                NawY = BasY - Dat(10) / 2
+            Case Else
+                If Dat(12) = 0 Then
+                    Ret(1) = BasY + Dat(10)
+                    NawY = BasY + Dat(10) / 2
+                Else
+                    Ret(1) = BasX + Dat(10)
+                    NawY = BasX + Dat(10) / 2
+                End If
+        End Select
+
+        'Ｘ方向 
+        BasY = IIf(Dat(0) > Dat(2), Dat(0), Dat(2))
+        BasX = IIf(Dat(0) > Dat(2), Dat(2), Dat(0))
+        Select Case Dat(7)                       '平行移動（線座標）符号の設定
+            Case 2
+                ' E.g. a larger X of 100 and Dat(9) of 10 give Ret(0) = 80 and NawX = 90.
+                Ret(0) = BasY - Dat(9) * 2
+                NawX = BasY - Dat(9)
+            Case 1
+                If Dat(11) = 0 Then
+                    Ret(0) = Dat(0)
+                    NawX = Dat(0) + Dat(9)
+                Else
+                    Ret(0) = Dat(2) - Dat(9)
+                    NawX = Dat(2)
+                End If
+            Case 3, 4, 5
+                ' When the smaller end is exactly 0, these cases use only the larger end.
+                If BasX = 0 Then
+                    Ret(0) = BasY + Dat(9)
+                    NawX = BasY + Dat(9)
+                Else
+                    Ret(0) = (BasY + BasX) / 2 - Dat(9)
+                    NawX = (BasY + BasX) / 2
+                End If
+            Case Else
+                If BasX = 0 Then
+                    Ret(0) = BasY
+                    NawX = BasY + Dat(9)
+                Else
+                    Ret(0) = BasX
+                    NawX = BasX + Dat(9)
+                End If
+        End Select
+
+
+        '原点の設定　　中心座標から、原点座標への座標変換
+        If Dat(6) = 0 Then                                 '角度のない場合
+
+            ' With no angle, the centre is used as the origin unchanged.
+            Ret(2) = NawX
+            Ret(3) = NawY
+
+        Else                                                        '角度まで含んだ変換
+
+            BasX = NawX - Dat(0)
+            BasY = NawY - Dat(1)
+            '角度　原点　中心　半径
+            RadR = Math.Sqrt((BasX ^ 2) + (BasY ^ 2))               '半径（中心原点)
+            If Dat(6) <> 0 Then
+                ' A zero BasX makes the ratio infinite, so RadC is plus or minus 90 degrees in
+                ' radians; both zero give NaN.
+                RadC = Math.Atan(BasY / BasX)                       '開始位置の角度（中心原点）
+            Else
+                RadC = 0
+            End If
+
+            '回転後の座標を計算
+            RadD = Math.PI / 180 * Dat(6)                   '回転後の座標
+            RadD = RadD + RadC
+            RadD = IIf(RadD > 360, RadD - 360, RadD)
+            RadD = IIf(RadD < 0, RadD + 360, RadD)
+            Ret(2) = Math.Cos(RadD) * RadR
+            Ret(3) = Math.Sin(RadD) * RadR
+
+        End If
+
+    End Sub
+
+    Private Sub ラインデータToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ラインデータToolStripMenuItem.Click
+
+        Dim ChVal() As String
+        Dim ChNu As Integer
+        Dim ObjectMonitor As New ObjectMonitor
+        Dim LsTmp As System.Windows.Forms.ListView = ObjectMonitor.ListView1
+        Dim LvItm As System.Windows.Forms.ListViewItem
+
+        With LsTmp
+            .Clear()
+            .View = View.Details
+            .FullRowSelect = True
+            .GridLines = True
+
+            With .Columns
+                .Add("線種")
+                .Add("座標")
+                .Add("始点")
+                .Add("終点")
+            End With
+        End With
+
+        '横線
+        For ChNu = 0 To LineXM.Count - 1
+            ' Line record fields: 7 is shown as the type, 2 as the coordinate, 4 as the start and
+            ' 6 as the end.
+            ChVal = LineXM(ChNu).ToString.Split(vbCr)
+            LvItm = LsTmp.Items.Add("横線(" & ChVal(7) & ")")
+            LvItm.SubItems.Add(ChVal(2))
+            LvItm.SubItems.Add(ChVal(4))
+            LvItm.SubItems.Add(ChVal(6))
+        Next
+
+        '縦線
+        For ChNu = 0 To LineYM.Count - 1
+            ChVal = LineYM(ChNu).ToString.Split(vbCr)
+            LvItm = LsTmp.Items.Add("縦線(" & ChVal(7) & ")")
+            LvItm.SubItems.Add(ChVal(2))
+            LvItm.SubItems.Add(ChVal(4))
+            LvItm.SubItems.Add(ChVal(6))
+        Next
+
+        'コラム幅の自動調整
+        For ChNu = 0 To LsTmp.Columns.Count - 1
+            ' Width -2 sizes each column to fit both its header and its longest item.
+            LsTmp.Columns(ChNu).Width = -2
+        Next
+
+        ObjectMonitor.ShowDialog()
+
+    End Sub
+
+    Private Sub テキストデータToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles テキストデータToolStripMenuItem.Click
+
+        Dim ChVal() As String
+        Dim ChNu As Integer
+        Dim Ck As Integer
+        Dim ObjectMonitor As New ObjectMonitor
+        Dim LsTmp As System.Windows.Forms.ListView = ObjectMonitor.ListView1
+        Dim LvItm As System.Windows.Forms.ListViewItem
+
+        With LsTmp
+            .Clear()
+            .View = View.Details
+            .FullRowSelect = True
+            .GridLines = True
+
+            With .Columns
+                .Add("テキスト")
+                .Add("横位置")
+                .Add("縦位置")
+                .Add("基点　X軸")
+                .Add("基点　Y軸")
+                .Add("１１")
+                .Add("２１")
+                .Add("文字高さ")
+                .Add("４１")
+                .Add("角度")
+                .Add("X軸あわせ")
+                .Add("Y軸あわせ")
+            End With
+        End With
+
+        '文字
+        For ChNu = 0 To TexM.Count - 1
+            ChVal = TexM(ChNu).ToString.Split(vbCr)
+            LvItm = LsTmp.Items.Add(ChVal(1))
+            With LvItm.SubItems
+                .Add(ChVal(3))
+                .Add(ChVal(5))
+                ' Each text record needs at least 18 fields.
+                For Ck = 6 To 17
+                    .Add(ChVal(Ck))
+                Next
+            End With
+        Next
+
+        'コラム幅の自動調整
+        For ChNu = 0 To LsTmp.Columns.Count - 1
+            LsTmp.Columns(ChNu).Width = -2
+        Next
+
+        ObjectMonitor.ShowDialog()
+
+    End Sub
+
+    Private Sub 処理されていないオブジェクトToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 処理されていないオブジェクトToolStripMenuItem.Click
+
+        Dim ChVal() As String
+        Dim ChNu As Integer
+        Dim ObjectMonitor As New ObjectMonitor
+        Dim LsTmp As System.Windows.Forms.ListView = ObjectMonitor.ListView1
+        Dim LvItm As System.Windows.Forms.ListViewItem
+
+        ' No dialog is shown when there is nothing to list.
+        If NoBlk.Count = 0 Then
+            Exit Sub
+        End If
+
+        With LsTmp
+            .Clear()
+            .View = View.Details
+            .FullRowSelect = True
+            .GridLines = True
+            With .Columns
+                .Add("オブジェクト")
+                .Add("場所")
+            End With
+        End With
+
+        '文字
+        For ChNu = 0 To NoBlk.Count - 1
+            ChVal = NoBlk(ChNu).ToString.Split(vbCr)
+            LvItm = LsTmp.Items.Add(ChVal(1))
+            LvItm.SubItems.Add(ChVal(0))
+        Next
+
+        'コラム幅の自動調整
+        For ChNu = 0 To LsTmp.Columns.Count - 1
+            LsTmp.Columns(ChNu).Width = -2
+        Next
+
+        ObjectMonitor.ShowDialog()
+
+    End Sub
+
+    Private Sub ToolStripMenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem4.Click
+        Dim ofd As System.Windows.Forms.OpenFileDialog = OpenFileDialog1
+
+        '初期設定
+        With ofd
+            .Title = "ファイルの読込"
+            .AddExtension = True                                       '拡張子の自動追加
+            .CheckFileExists = True                                    '存在しないと怒る
+            .CheckPathExists = True
+            .Filter = "ＣＡＤ図面（ＤＸＦファイル）|*.dxf"          'ファイルの種類（ワイルドカード指定）
+            .DefaultExt = "dxf"
+            ' The current file is preselected only while it still exists.
+            If System.IO.File.Exists(NowFile) Then                                    '初期表示するファイル名（ディフォルト値）
+                .FileName = NowFile
+            Else
+                .FileName = ""
+            End If
+            .Multiselect = False
+        End With
+
+        'ダイアログボックスを表示する
+        If ofd.ShowDialog() <> System.Windows.Forms.DialogResult.OK Then
+            Exit Sub
+        End If
+        If System.IO.File.Exists(ofd.FileName) = False Then
+            Exit Sub
+        End If
+
+        '読込を行う
+        Me.Text = System.IO.Path.GetFileName(ofd.FileName)
+        NowFile = ofd.FileName
+
+        'dxfファイルの読込
+        Call ReadDxf(ofd.FileName)
+
+        ofd = Nothing
+
+    End Sub
+
+    Private Sub ToolStripMenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem5.Click
+
+        If ToolStripMenuItem5.Checked Then
+            ToolStripMenuItem5.Checked = False
+            Me.TopMost = False
+        Else
+            ToolStripMenuItem5.Checked = True
+            Me.TopMost = True
+        End If
+
+    End Sub
+
+    Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
+        Call Bait(25)
+    End Sub
+
+    Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
+        Call Bait(50)
+    End Sub
+
+    Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
+        Call Bait(75)
+    End Sub
+
+    Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click
+        Call Bait(100)
+    End Sub
+
+    Private Sub ToolStripMenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem12.Click
+        Call Bait(150)
+    End Sub
+
+    Private Sub ToolStripMenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem13.Click
+        Call Bait(200)
+    End Sub
+End Class
