@@ -497,7 +497,7 @@ Public Class Form1
             Flm(ch).Checked = False
         Next
         Flm(Fld).Checked = True
-        ToolStripStatusLabel6.Text = Flm(Fld).Text
+        ToolStripStatusLabel6.Text = "フィルタ種別:" & Flm(Fld).Text
         For ch = 0 To 8
             ChVal = Flv(ch).Split(vbTab)
             Flm(ch).Text = ChVal(7)
@@ -736,11 +736,210 @@ Public Class Form1
             RadD = RadD + RadC
             RadD = IIf(RadD > 360, RadD - 360, RadD)
             RadD = IIf(RadD < 0, RadD + 360, RadD)
-            Ret(2) = Math.Cos(RadD) * RadR
-            Ret(3) = Math.Sin(RadD) * RadR
+            Ret(2) = Math.Cos(RadD) * RadR + Dat(0)
+            Ret(3) = Math.Sin(RadD) * RadR + Dat(1)
 
         End If
 
+    End Sub
+
+    ''' <summary>
+    ''' Reads the ENTITIES section of a DXF file into TexM, LineXM, LineYM and NoBlk, with the
+    ''' drawing shifted so that its lowest X and Y are 0, and draws it into Ax. Entities on a layer
+    ''' in NoLayer are left out, but every layer still goes into AcLayer.
+    ''' </summary>
+    Private Sub ReadDxf(ByVal FileName As String)
+        Dim Ent As New List(Of List(Of String))             'オブジェクト（名称、行番号、グループコードと値）
+        Dim Ob As List(Of String) = Nothing
+        Dim Sec As String = ""                              '読込中のセクション
+        Dim Seg As New List(Of Object())                    '線分（名称、X1、Y1、X2、Y2）
+        Dim Tex As New List(Of Object())                    '文字（オブジェクト、文字列、Jyusin用データ、11/21の有無）
+        Dim Pl As List(Of Single) = Nothing                 'POLYLINEの頂点
+        Dim PlC As Boolean                                  'POLYLINEが閉じているか
+        Dim Pt As List(Of Single)
+        Dim Ly As String
+        Dim St As String
+        Dim Dat() As Single
+        Dim Ret() As Single = Nothing
+        Dim At As Integer
+        Dim MnX As Single = Single.MaxValue, MnY As Single = Single.MaxValue
+        Dim MxX As Single = Single.MinValue, MxY As Single = Single.MinValue
+
+        Mj = System.IO.File.ReadAllLines(FileName, Enc)
+        AcLayer = New ArrayList
+        NoBlk = New ArrayList
+        TexM = New ArrayList
+        LineXM = New ArrayList
+        LineYM = New ArrayList
+
+        'グループコードと値の組をENTITIESセクションのオブジェクトごとにまとめる
+        For i As Integer = 0 To Mj.Length - 2 Step 2
+            If Trim(Mj(i)) = "0" Then
+                Ob = New List(Of String) From {Trim(Mj(i + 1)), (i + 2).ToString}
+                If Ob(0) = "ENDSEC" Then Sec = ""
+                If Sec = "ENTITIES" Then Ent.Add(Ob)
+            ElseIf Ob Is Nothing Then
+            ElseIf Trim(Mj(i)) = "2" AndAlso Ob(0) = "SECTION" Then
+                Sec = Trim(Mj(i + 1))
+            Else
+                Ob.Add(Trim(Mj(i)))
+                Ob.Add(Mj(i + 1))
+            End If
+        Next
+
+        For Each Ob In Ent
+            Ly = Gv(Ob, "8")
+            If AcLayer.Contains(Ly) = False Then AcLayer.Add(Ly)
+            Select Case Ob(0)
+                Case "VERTEX"
+                    If Pl IsNot Nothing Then Pl.AddRange({Val(Gv(Ob, "10")), Val(Gv(Ob, "20"))})
+                Case "SEQEND"
+                    If Pl IsNot Nothing Then Rensen(Seg, "POLYLINE", Pl, PlC)
+                    Pl = Nothing
+                Case Else
+                    If NoLayer.Contains(Ly) Then Continue For
+                    Select Case Ob(0)
+                        Case "LINE"
+                            Seg.Add({"LINE", Val(Gv(Ob, "10")), Val(Gv(Ob, "20")), Val(Gv(Ob, "11")), Val(Gv(Ob, "21"))})
+                        Case "LWPOLYLINE"
+                            Pt = New List(Of Single)
+                            For k As Integer = 2 To Ob.Count - 2 Step 2
+                                If Ob(k) = "10" Or Ob(k) = "20" Then Pt.Add(Val(Ob(k + 1)))
+                            Next
+                            Rensen(Seg, "LWPOLYLINE", Pt, (Val(Gv(Ob, "70")) And 1) = 1)
+                        Case "POLYLINE"
+                            Pl = New List(Of Single)
+                            PlC = (Val(Gv(Ob, "70")) And 1) = 1
+                        Case "TEXT", "MTEXT"
+                            ReDim Dat(12)
+                            St = Gv(Ob, "1")
+                            Dat(7) = Val(Gv(Ob, "72"))
+                            Dat(8) = Val(Gv(Ob, "73"))
+                            If Ob(0) = "MTEXT" Then
+                                '文字列はグループ3の続きにグループ1、改行は空白にする
+                                St = ""
+                                For k As Integer = 2 To Ob.Count - 2 Step 2
+                                    If Ob(k) = "3" Then St = St & Ob(k + 1)
+                                Next
+                                St = Replace(St & Gv(Ob, "1"), "\P", " ")
+                                '基点の位置（1:左上～9:右下）をTEXTの72/73に置き換える
+                                At = Math.Max(1, Val(Gv(Ob, "71"))) - 1
+                                Dat(7) = At Mod 3
+                                Dat(8) = 3 - At \ 3
+                            End If
+                            Dat(0) = Val(Gv(Ob, "10"))
+                            Dat(1) = Val(Gv(Ob, "20"))
+                            'TEXTの位置合わせ点（11/21）、MTEXTでは基点そのもの
+                            Dim Has11 As Boolean = Ob(0) = "MTEXT" OrElse Gv(Ob, "11") <> ""
+                            Dat(6) = Val(Gv(Ob, "50"))
+                            Dat(10) = Val(Gv(Ob, "40"))
+                            '文字幅の半分：全角（2バイト）で文字高さ、半角でその半分
+                            Dat(9) = Enc.GetByteCount(St) * Dat(10) / 4 * IIf(Ob(0) = "TEXT" AndAlso Val(Gv(Ob, "41")) > 0, Val(Gv(Ob, "41")), 1)
+                            If Has11 Then
+                                Dat(2) = IIf(Ob(0) = "MTEXT", Dat(0), Val(Gv(Ob, "11")))
+                                Dat(3) = IIf(Ob(0) = "MTEXT", Dat(1), Val(Gv(Ob, "21")))
+                                MnX = Math.Min(MnX, Dat(2)) : MxX = Math.Max(MxX, Dat(2))
+                                MnY = Math.Min(MnY, Dat(3)) : MxY = Math.Max(MxY, Dat(3))
+                            End If
+                            MnX = Math.Min(MnX, Dat(0)) : MxX = Math.Max(MxX, Dat(0) + Dat(9) * 2)
+                            MnY = Math.Min(MnY, Dat(1)) : MxY = Math.Max(MxY, Dat(1) + Dat(10))
+                            Tex.Add({Ob, St, Dat, Has11})
+                        Case Else
+                            NoBlk.Add(Ob(1) & vbCr & Ob(0))
+                    End Select
+            End Select
+        Next
+
+        '図面の範囲
+        For Each Sg In Seg
+            MnX = Math.Min(MnX, Math.Min(Sg(1), Sg(3))) : MxX = Math.Max(MxX, Math.Max(Sg(1), Sg(3)))
+            MnY = Math.Min(MnY, Math.Min(Sg(2), Sg(4))) : MxY = Math.Max(MxY, Math.Max(Sg(2), Sg(4)))
+        Next
+        If MnX > MxX Then
+            MnX = 0 : MnY = 0 : MxX = 0 : MxY = 0
+        End If
+        WiWidth = Math.Ceiling(MxX - MnX)
+        WiHeight = Math.Ceiling(MxY - MnY)
+        Xper = Canbas / Math.Max(1, Math.Max(WiWidth, WiHeight))
+        Yper = Xper
+        '右端と下端の線の分、1ピクセル広くする
+        HyWidth = WiWidth * Xper + 1
+        HyHeight = WiHeight * Yper + 1
+
+        If Ax IsNot Nothing Then Ax.Dispose()
+        Ax = New Bitmap(HyWidth, HyHeight)
+        Using Gr As Graphics = Graphics.FromImage(Ax)
+            Gr.Clear(Color.White)
+
+            '線：長さがLgLmt以上で、傾きがCosLm度以内のものを横線・縦線とする
+            For Each Sg In Seg
+                Dim X1 As Single = Sg(1) - MnX, Y1 As Single = Sg(2) - MnY
+                Dim X2 As Single = Sg(3) - MnX, Y2 As Single = Sg(4) - MnY
+                Gr.DrawLine(Pens.Black, RdX(X1), RdY(Y1), RdX(X2), RdY(Y2))
+                If Math.Sqrt((X2 - X1) ^ 2 + (Y2 - Y1) ^ 2) < LgLmt Then Continue For
+                If Rad(Math.Abs(Y2 - Y1), Math.Abs(X2 - X1)) Then
+                    LineXM.Add(Join({"", "<Yr>:", (Y1 + Y2) / 2, "<Xs>:", Math.Min(X1, X2), "<Xe>:", Math.Max(X1, X2), Sg(0)}, vbCr))
+                ElseIf Rad(Math.Abs(X2 - X1), Math.Abs(Y2 - Y1)) Then
+                    LineYM.Add(Join({"", "<Xr>:", (X1 + X2) / 2, "<Ys>:", Math.Min(Y1, Y2), "<Ye>:", Math.Max(Y1, Y2), Sg(0)}, vbCr))
+                End If
+            Next
+
+            '文字：Jyusinで左上と中心を求め、基点を中心に回して描く
+            For Each Tx In Tex
+                Ob = Tx(0)
+                Dat = Tx(2)
+                Dat(0) = Dat(0) - MnX
+                Dat(1) = Dat(1) - MnY
+                If Tx(3) Then
+                    Dat(2) = Dat(2) - MnX
+                    Dat(3) = Dat(3) - MnY
+                End If
+                Dat(11) = Dat(2)
+                Dat(12) = Dat(3)
+                Jyusin(Dat, Ret)
+                TexM.Add(Join({"", Tx(1), "<Xr>:", Ret(2), "<Yr>:", Ret(3), Gv(Ob, "10"), Gv(Ob, "20"), Gv(Ob, "11"), Gv(Ob, "21"), Gv(Ob, "40"), Gv(Ob, "41"), Gv(Ob, "50"), Dat(7), Dat(8), "", "", ""}, vbCr))
+                If Dat(10) * Yper > 0 Then
+                    Using Ft As New Font(FontFamily.GenericSansSerif, Dat(10) * Yper, GraphicsUnit.Pixel)
+                        Gr.TranslateTransform(RdX(Dat(0)), RdY(Dat(1)))
+                        Gr.RotateTransform(-Dat(6))
+                        Gr.DrawString(Tx(1), Ft, Brushes.Black, (Ret(0) - Dat(0)) * Xper, (Dat(1) - Ret(1)) * Yper)
+                        Gr.ResetTransform()
+                    End Using
+                End If
+            Next
+        End Using
+
+        PictureBox1.Image = Ax
+        PictureBox1.Width = HyWidth * Zm
+        PictureBox1.Height = HyHeight * Zm
+
+        テキストの取り出しToolStripMenuItem.Enabled = True
+        KopiToolStripMenuItem.Enabled = True
+        ToolStripMenuItem1.Enabled = True
+        レイヤー表示設定ToolStripMenuItem.Enabled = True
+        データ確認ToolStripMenuItem.Enabled = True
+        ToolStripMenuItem6.Enabled = True
+
+    End Sub
+
+    'オブジェクトのグループコードの値（最初のもの）、無い場合は空文字
+    Private Function Gv(ByVal Ob As List(Of String), ByVal Code As String) As String
+        For k As Integer = 2 To Ob.Count - 2 Step 2
+            If Ob(k) = Code Then
+                Return Ob(k + 1)
+            End If
+        Next
+        Return ""
+    End Function
+
+    '頂点（X、Yの順）を結ぶ線分を加える。閉じている場合は最後と最初も結ぶ
+    Private Sub Rensen(ByVal Seg As List(Of Object()), ByVal Nm As String, ByVal Pt As List(Of Single), ByVal Cl As Boolean)
+        For k As Integer = 0 To Pt.Count - 4 Step 2
+            Seg.Add({Nm, Pt(k), Pt(k + 1), Pt(k + 2), Pt(k + 3)})
+        Next
+        If Cl AndAlso Pt.Count >= 4 Then
+            Seg.Add({Nm, Pt(Pt.Count - 2), Pt(Pt.Count - 1), Pt(0), Pt(1)})
+        End If
     End Sub
 
     Private Sub ラインデータToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ラインデータToolStripMenuItem.Click
