@@ -9,10 +9,16 @@ Public Class FilterSet
     Dim Cur As Integer = -1
 
     Private Sub FilterSet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Namae(ComboBox1)
+    End Sub
+
+    'フィルタ名を並べ直し、Fldを選ぶ（TextDrowも使う）
+    Friend Shared Sub Namae(ByVal Cb As ComboBox)
+        Cb.Items.Clear()
         For i As Integer = 0 To 8
-            ComboBox1.Items.Add(Flv(i).Split(vbTab)(7))
+            Cb.Items.Add(Flv(i).Split(vbTab)(7))
         Next
-        ComboBox1.SelectedIndex = Fld
+        Cb.SelectedIndex = Fld
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged

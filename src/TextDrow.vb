@@ -5,16 +5,7 @@
 Public Class TextDrow
 
     Private Sub TextDrow_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Namae()
-    End Sub
-
-    'フィルタ名を並べ直し、Fldを選んで結果を表示する
-    Private Sub Namae()
-        ComboBox1.Items.Clear()
-        For i As Integer = 0 To 8
-            ComboBox1.Items.Add(Flv(i).Split(vbTab)(7))
-        Next
-        ComboBox1.SelectedIndex = Fld
+        FilterSet.Namae(ComboBox1)
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
@@ -24,9 +15,10 @@ Public Class TextDrow
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim FilterSet As New FilterSet
-        FilterSet.ShowDialog()
-        Namae()
+        Dim Fs As New FilterSet
+        Fs.ShowDialog()
+        ' Choosing Fld again shows SortRu's result for the edited preset.
+        FilterSet.Namae(ComboBox1)
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click

@@ -32,8 +32,9 @@ Friend Module Kyoutsu
     End Function
 
     ''' <summary>
-    ''' A table on layer WAKU: horizontal lines at Y 100, 200 and 300 and vertical lines at X 100,
-    ''' 200, 300 and 400, from X 100 to 400 and Y 100 to 300; its six texts are on layer MOJI.
+    ''' A two-row, three-column table on layer WAKU: horizontal lines at Y 100, 200 and 300, vertical
+    ''' lines at X 100, 200, 300 and 400, its six texts on layer MOJI. Shifted as ReadDxf shifts it,
+    ''' it lies from X 0 to 300 and Y 0 to 200.
     ''' </summary>
     Function Hyou() As Object()
         Dim L As New List(Of Object)
@@ -51,11 +52,28 @@ Friend Module Kyoutsu
     End Function
 
     ''' <summary>
+    ''' A started Form1 with the table, and any more entities, dropped on it and all of it selected.
+    ''' </summary>
+    Function HyouKidou(ByVal ParamArray Extra() As Object) As Form1
+        Dim F = Kidou()
+        Otosu(F, Dxf(Hyou().Concat(Extra).ToArray))
+        Sentaku(F, -10, 210, 310, -10)
+        Return F
+    End Function
+
+    ''' <summary>
     ''' Calls one of the form's private members, as its menu or event would.
     ''' </summary>
     Function Yobu(ByVal Ob As Object, ByVal Name As String, ByVal ParamArray Args() As Object) As Object
         Return Ob.GetType.GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Ob, Args)
     End Function
+
+    ''' <summary>
+    ''' Drops a file on the drawing panel, as the user opens a drawing.
+    ''' </summary>
+    Sub Otosu(ByVal F As Form1, ByVal P As String)
+        Yobu(F, "Panel1_DragDrop", F.Panel1, New DragEventArgs(New DataObject(DataFormats.FileDrop, {P}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+    End Sub
 
     ''' <summary>
     ''' Sets the selection box in drawing units, as dragging the mouse does.
@@ -80,14 +98,20 @@ Friend Module Kyoutsu
                                     If Mae.Contains(F) = False AndAlso F.Visible Then
                                         Mae.Add(F)
                                         Ret.Add(F.Text)
-                                        If Dlg IsNot Nothing Then Dlg(F)
-                                        F.Close()
+                                        ' Posted, so that a message box that Dlg opens gets its own tick.
+                                        F.BeginInvoke(Sub()
+                                                          If Dlg IsNot Nothing Then Dlg(F)
+                                                          F.Close()
+                                                      End Sub)
                                     End If
                                 Next
                             End Sub
         Tm.Start()
-        Act()
-        Tm.Dispose()
+        Try
+            Act()
+        Finally
+            Tm.Dispose()
+        End Try
         Return Ret
     End Function
 
