@@ -779,6 +779,7 @@ Public Class Form1
                 If Ob(0) = "ENDSEC" Then Sec = ""
                 If Sec = "ENTITIES" Then Ent.Add(Ob)
             ElseIf Ob Is Nothing Then
+                '最初のグループコード0より前は読み飛ばす
             ElseIf Trim(Mj(i)) = "2" AndAlso Ob(0) = "SECTION" Then
                 Sec = Trim(Mj(i + 1))
             Else
