@@ -914,8 +914,9 @@ Public Class Form1
         PictureBox1.Width = HyWidth * Zm
         PictureBox1.Height = HyHeight * Zm
 
-        テキストの取り出しToolStripMenuItem.Enabled = True
-        KopiToolStripMenuItem.Enabled = True
+        ' The trial lock turns ファイルの読込 off; the copy commands stay off with it.
+        テキストの取り出しToolStripMenuItem.Enabled = ToolStripMenuItem4.Enabled
+        KopiToolStripMenuItem.Enabled = ToolStripMenuItem4.Enabled
         ToolStripMenuItem1.Enabled = True
         レイヤー表示設定ToolStripMenuItem.Enabled = True
         データ確認ToolStripMenuItem.Enabled = True

@@ -38,6 +38,8 @@ Public Class JobTests
             Assert.Equal(Hyo, Clipboard.GetText)
             Assert.Equal({"使用制限"}, Msg)
             Assert.False(F.テキストの取り出しToolStripMenuItem.Enabled Or F.KopiToolStripMenuItem.Enabled Or F.ToolStripMenuItem4.Enabled)
+            F.ToolStripMenuItem1.PerformClick()
+            Assert.False(F.テキストの取り出しToolStripMenuItem.Enabled Or F.KopiToolStripMenuItem.Enabled)
         End Using
     End Sub
 
