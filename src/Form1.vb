@@ -389,6 +389,8 @@ Public Class Form1
                 Dim myPen As New Pen(Color.Red, 2)              'ペンを生成
                 myPen.DashStyle = Drawing2D.DashStyle.Solid     '実線
                 .DrawRectangle(myPen, Sl(0), Sl(1), Sl(2), Sl(3))
+                myPen.Dispose()
+                .Dispose()
             End With
         End If
 
@@ -724,9 +726,9 @@ Public Class Form1
             '角度　原点　中心　半径
             RadR = Math.Sqrt((BasX ^ 2) + (BasY ^ 2))               '半径（中心原点)
             If Dat(6) <> 0 Then
-                ' A zero BasX makes the ratio infinite, so RadC is plus or minus 90 degrees in
-                ' radians; both zero give NaN.
-                RadC = Math.Atan(BasY / BasX)                       '開始位置の角度（中心原点）
+                ' Atan2 keeps the quadrant, so a centre left of the point gives an angle past 90
+                ' degrees; both zero give 0.
+                RadC = Math.Atan2(BasY, BasX)                       '開始位置の角度（中心原点）
             Else
                 RadC = 0
             End If
@@ -734,8 +736,8 @@ Public Class Form1
             '回転後の座標を計算
             RadD = Math.PI / 180 * Dat(6)                   '回転後の座標
             RadD = RadD + RadC
-            RadD = IIf(RadD > 360, RadD - 360, RadD)
-            RadD = IIf(RadD < 0, RadD + 360, RadD)
+            RadD = IIf(RadD > 2 * Math.PI, RadD - 2 * Math.PI, RadD)
+            RadD = IIf(RadD < 0, RadD + 2 * Math.PI, RadD)
             Ret(2) = Math.Cos(RadD) * RadR + Dat(0)
             Ret(3) = Math.Sin(RadD) * RadR + Dat(1)
 

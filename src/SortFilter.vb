@@ -15,6 +15,7 @@ Module SortFilter
         Dim y1 As Integer
         Dim Target As String()
         Dim dataP As String()
+        Dim Gyoto As Boolean                                '行の最初のセルがまだ書かれていない
 
         Dim Ruku As String = main.Flv(main.Fld)
 
@@ -67,6 +68,7 @@ Module SortFilter
                         End If
                     Next
 
+                    Gyoto = True
                     For K = 0 To YrT.Length - 2
                         Tmp2 = New ArrayList
                         x1 = Val(YrT(K))
@@ -109,14 +111,16 @@ Module SortFilter
                             If DataS2 = "" Then
                                 DataS2 = Tmp3
                             Else
-                                ' The first cell of each row is joined with the row separator, and
-                                ' later cells with the cell separator.
-                                If K = 0 Then
+                                ' The first cell written in each row, after any skipped empty
+                                ' ones, is joined with the row separator, and later cells with the
+                                ' cell separator.
+                                If Gyoto Then
                                     DataS2 = Kugi2(DataS(6), DataS2, Tmp3)
                                 Else
                                     DataS2 = Kugi2(DataS(4), DataS2, Tmp3)
                                 End If
                             End If
+                            Gyoto = False
                         End If
                     Next
                 Next

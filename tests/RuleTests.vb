@@ -48,6 +48,15 @@ Public Class RuleTests
             F.Jyusin(Dat, Ret)
             Assert.Equal(95, Ret(2), 3)
             Assert.Equal(105, Ret(3), 3)
+            Dat(6) = -90
+            F.Jyusin(Dat, Ret)
+            Assert.Equal(105, Ret(2), 3)
+            Assert.Equal(95, Ret(3), 3)
+            ' Right-aligned, so the centre lies left of the point.
+            Dat(6) = 90 : Dat(7) = 2
+            F.Jyusin(Dat, Ret)
+            Assert.Equal(95, Ret(2), 3)
+            Assert.Equal(95, Ret(3), 3)
         End Using
     End Sub
 
@@ -73,12 +82,13 @@ Public Class RuleTests
 
     <Fact>
     Sub SortRu_ExclusionWordsLeaveEmptyCellsKeptOrLeftOut()
-        ' Filter 1 keeps the empty cells that "3" and "単価" leave, filter 2 leaves them out.
+        ' Filter 1 keeps the empty cells that "数量", "りんご" and "3" leave. Filter 2 leaves them
+        ' out, yet still starts the second row with the row separator.
         Dim Kae As Action = Sub()
-                                Flv(1) = Join({"1", "1", "3", "価", ChrW(2) & "<TAB>" & ChrW(2), " ", ChrW(2) & "<CRLF>" & ChrW(2), "除外", "0"}, vbTab)
+                                Flv(1) = Join({"1", "1", "3" & vbLf & "りんご", "量", ChrW(2) & "<TAB>" & ChrW(2), " ", ChrW(2) & "<CRLF>" & ChrW(2), "除外", "0"}, vbTab)
                                 Flv(2) = Flv(1).Substring(0, Flv(1).Length - 1) & "1"
                             End Sub
-        Assert.Equal({"品名" & vbTab & "数量" & vbTab & vbCrLf & "りんご" & vbTab & vbTab & "120", "品名" & vbTab & "数量" & vbCrLf & "りんご" & vbTab & "120"}, Hyoukekka({1, 2}, Kae))
+        Assert.Equal({"品名" & vbTab & vbTab & "単価" & vbCrLf & vbTab & vbTab & "120", "品名" & vbTab & "単価" & vbCrLf & "120"}, Hyoukekka({1, 2}, Kae))
     End Sub
 
     <Fact>
