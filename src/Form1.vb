@@ -139,7 +139,6 @@ Public Class Form1
 
         'ズーム＆スクロール
         Dim XS As Single                                    '動かす方向
-        Dim YS As Single                                    '動かす方向
         Dim X As Single                                     'スクロールバーのＸ値
         Dim Y As Single                                     'スクロールバーのＹ値
         Dim DXWd As Integer
@@ -400,37 +399,23 @@ Public Class Form1
     Private Function RdX(ByVal DataI As String) As Single
         ' Drawing to screen is x * Xper, and Y is flipped because screen Y grows downward. Val
         ' reads only a leading number, so text that does not start with one gives 0.
-        Dim Rt As Single
-        Rt = Val(DataI) * Xper
-        Return Rt
+        Return Val(DataI) * Xper
     End Function
     Private Function RdX(ByVal DataI As Single) As Integer
-        Dim Rt As Integer
-        Rt = DataI * Xper
-        Return Rt
+        Return DataI * Xper
     End Function
     Private Function RdY(ByVal DataI As String) As Single
-        Dim Rt As Single
-        Rt = (WiHeight - Val(DataI)) * Yper
-        Return Rt
+        Return (WiHeight - Val(DataI)) * Yper
     End Function
     Private Function RdY(ByVal DataI As Single) As Integer
-        Dim Rt As Integer
-        Rt = (WiHeight - Val(DataI)) * Yper
-        Return Rt
+        Return (WiHeight - Val(DataI)) * Yper
     End Function
     'スクリーン座標化をＤＸＦデータ形式に-Zm乗の方も用意。
     Private Function RdX2(ByVal DataI As Integer) As Single
-        Dim Rt As Single
-        Rt = DataI / Xper
-        Return Rt
+        Return DataI / Xper
     End Function
     Private Function RdY2(ByVal DataI As Integer) As Single
-        Dim Rt As Single
-        Rt = DataI / Yper
-        Dim Rt2 As Single
-        Rt2 = WiHeight - Rt
-        Return Rt2
+        Return WiHeight - DataI / Yper
     End Function
 
     'Radial方向のデータを使う(線種）
@@ -640,12 +625,9 @@ Public Class Form1
         Dim BasY As Single                                  '（仮置き）原点用Yの座標
         Dim NawX As Single                                  '中心原点用Xの座標
         Dim NawY As Single                                  '中心原点用Yの座標
-        Dim RadX As Single                                  '回転後のＸ
-        Dim RadY As Single                                  '回転後のY
         Dim RadR As Single                                  '回転後のR
         Dim RadD As Single                                  '回転後の角度
         Dim RadC As Single                                  '回転後の開始点の角度
-        Dim Tm As Single                                    '履歴
 
         ReDim Ret(3)
 
@@ -734,7 +716,7 @@ Public Class Form1
             End If
 
             '回転後の座標を計算
-            RadD = Math.PI / 180 * Dat(6)                   '回転後の座標
+            RadD = Pit * Dat(6)                             '回転後の座標
             RadD = RadD + RadC
             RadD = IIf(RadD > 2 * Math.PI, RadD - 2 * Math.PI, RadD)
             RadD = IIf(RadD < 0, RadD + 2 * Math.PI, RadD)
