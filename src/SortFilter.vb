@@ -8,7 +8,7 @@ Module SortFilter
         Dim Tmp3 As String
         Dim Tmp4 As String()
         Dim DataT As String()
-        Dim DataS(0) As String
+        Dim DataS() As String
         Dim DataS2 As String
         Dim x1 As Integer
         Dim x2 As Integer
@@ -51,7 +51,6 @@ Module SortFilter
                     Return ""
                 End If
 
-                Tmp2 = New ArrayList
                 For i = XrT.Length - 1 To 1 Step -1
                     Tmp1 = New ArrayList
                     x1 = Val(XrT(i))
@@ -131,7 +130,6 @@ Module SortFilter
                     Return ""
                 End If
 
-                Tmp2 = New ArrayList
                 For i = XrT.Length - 1 To 1 Step -1
                     Tmp1 = New ArrayList
                     x1 = Val(XrT(i))
@@ -179,7 +177,6 @@ Module SortFilter
                     Return ""
                 End If
 
-                Tmp2 = New ArrayList
                 For i = 0 To YrT.Length - 2
                     Tmp1 = New ArrayList
                     x1 = Val(YrT(i))
@@ -258,17 +255,12 @@ Module SortFilter
         If main.LineXM2.Count = 0 Then Exit Sub
 
         ReDim XrT(main.LineXM2.Count - 1)
-        If XrT.Length = 0 Then Exit Sub
 
         Dim i As Integer
         Dim y As Integer
-        Dim Tmp1 As String()
-        Dim Tmp2 As String
 
         For i = 0 To main.LineXM2.Count - 1
-            Tmp2 = main.LineXM2.Item(i).ToString
-            Tmp1 = Tmp2.Split(vbCr)
-            XrT(i) = TenkY(Tmp1(2))
+            XrT(i) = TenkY(main.LineXM2.Item(i).ToString.Split(vbCr)(2))
         Next
 
         System.Array.Sort(XrT)
@@ -305,17 +297,12 @@ Module SortFilter
         If main.LineYM2.Count = 0 Then Exit Sub
 
         ReDim YrT(main.LineYM2.Count - 1)
-        If YrT.Length = 0 Then Exit Sub
 
         Dim i As Integer
         Dim y As Integer
-        Dim Tmp1 As String()
-        Dim Tmp2 As String
 
         For i = 0 To main.LineYM2.Count - 1
-            Tmp2 = main.LineYM2.Item(i).ToString
-            Tmp1 = Tmp2.Split(vbCr)
-            YrT(i) = Tenk(Tmp1(2))
+            YrT(i) = Tenk(main.LineYM2.Item(i).ToString.Split(vbCr)(2))
         Next
 
         System.Array.Sort(YrT)
