@@ -10,9 +10,9 @@ Module SortFilter
         Dim DataT As String()
         Dim DataS() As String
         Dim DataS2 As String
-        Dim x1 As Integer
-        Dim x2 As Integer
-        Dim y1 As Integer
+        Dim Line1 As Integer
+        Dim Line2 As Integer
+        Dim Pos As Integer
         Dim Target As String()
         Dim dataP As String()
         Dim Gyoto As Boolean                                '行の最初のセルがまだ書かれていない
@@ -53,15 +53,15 @@ Module SortFilter
 
                 For i = XrT.Length - 1 To 1 Step -1
                     Tmp1 = New ArrayList
-                    x1 = Val(XrT(i))
-                    x2 = Val(XrT(i - 1))
+                    Line1 = Val(XrT(i))
+                    Line2 = Val(XrT(i - 1))
                     For j = 0 To Target.Length - 1
                         ' A piece record splits on CR with the text at 1, X at 3 and Y at 5.
                         dataP = Target(j).Split(vbCr)
-                        y1 = Val(dataP(5))
+                        Pos = Val(dataP(5))
                         ' The comparisons are strict, so a piece lying exactly on a line belongs
                         ' to no band.
-                        If y1 < x1 AndAlso y1 > x2 Then
+                        If Pos < Line1 AndAlso Pos > Line2 Then
                             '２本引いた枠の中
                             Tmp1.Add(Target(j))
                         End If
@@ -70,13 +70,13 @@ Module SortFilter
                     Gyoto = True
                     For K = 0 To YrT.Length - 2
                         Tmp2 = New ArrayList
-                        x1 = Val(YrT(K))
-                        x2 = Val(YrT(K + 1))
+                        Line1 = Val(YrT(K))
+                        Line2 = Val(YrT(K + 1))
                         For j = 0 To Tmp1.Count - 1
                             dataP = Tmp1(j).ToString.Split(vbCr)
 
-                            y1 = Val(dataP(3))
-                            If y1 > x1 AndAlso y1 < x2 Then
+                            Pos = Val(dataP(3))
+                            If Pos > Line1 AndAlso Pos < Line2 Then
                                 '２本引いた枠の中
                                 Tmp2.Add(Tmp1(j))
                             End If
@@ -132,13 +132,13 @@ Module SortFilter
 
                 For i = XrT.Length - 1 To 1 Step -1
                     Tmp1 = New ArrayList
-                    x1 = Val(XrT(i))
-                    x2 = Val(XrT(i - 1))
+                    Line1 = Val(XrT(i))
+                    Line2 = Val(XrT(i - 1))
                     For j = 0 To Target.Length - 1
                         dataP = Target(j).Split(vbCr)
 
-                        y1 = Val(dataP(5))
-                        If y1 < x1 AndAlso y1 > x2 Then
+                        Pos = Val(dataP(5))
+                        If Pos < Line1 AndAlso Pos > Line2 Then
                             '２本引いた枠の中
                             Tmp1.Add(Target(j))
                         End If
@@ -179,13 +179,13 @@ Module SortFilter
 
                 For i = 0 To YrT.Length - 2
                     Tmp1 = New ArrayList
-                    x1 = Val(YrT(i))
-                    x2 = Val(YrT(i + 1))
+                    Line1 = Val(YrT(i))
+                    Line2 = Val(YrT(i + 1))
                     For j = 0 To Target.Length - 1
                         dataP = Target(j).Split(vbCr)
 
-                        y1 = Val(dataP(3))
-                        If y1 > x1 AndAlso y1 < x2 Then
+                        Pos = Val(dataP(3))
+                        If Pos > Line1 AndAlso Pos < Line2 Then
                             '２本引いた枠の中
                             Tmp1.Add(Target(j))
                         End If
