@@ -48,7 +48,7 @@ Public Class Form1
 
         '変数の初期化、設定値の読込
         NoLayer = New ArrayList
-        ' Zm is a plain factor where 1 means 100 %, not a percentage; Bait converts from percent.
+        ' Zm is a plain factor where 1 means 100 %, not a percentage; ZoomTo converts from percent.
         Zm = 1
         ' Index n must hold item Fn, because the filter click handler takes the digit from the
         ' item name and uses it as the index.
@@ -223,7 +223,7 @@ Public Class Form1
     ''' Zooms to a fixed percentage, e.g. 150 sets Zm to 1.5. Unlike the wheel path, it keeps the
     ''' raw scroll offset and does not clamp to 0.1 to 5.
     ''' </summary>
-    Private Sub Bait(ByVal Zms As Single)
+    Private Sub ZoomTo(ByVal Zms As Single)
         Dim DXWd As Integer
         Dim DYHe As Integer
 
@@ -275,8 +275,8 @@ Public Class Form1
         'キーボード取得時に２度取得がおきる
         '範囲指定テキスト抽出
 
-        Dim wg As Integer
-        Dim Ck As Integer
+        Dim PanelY As Integer
+        Dim PanelX As Integer
         Dim GaX As Integer
         Dim GaY As Integer
         Dim X1 As Integer
@@ -323,23 +323,23 @@ Public Class Form1
                 Y2 = 0 - Panel1.AutoScrollPosition.Y
 
                 'Panel1領域外でマウスボタンを離していると、スクロールするコード
-                Ck = Panel1.PointToClient(Cursor.Position).X
-                wg = Panel1.PointToClient(Cursor.Position).Y
+                PanelX = Panel1.PointToClient(Cursor.Position).X
+                PanelY = Panel1.PointToClient(Cursor.Position).Y
                 ' Outside the panel, the view scrolls by the distance the cursor is past the edge
                 ' on each pass, e.g. 30 px left of the panel scrolls 30 px left.
-                If Ck < 0 Then
-                    X2 = X2 + Ck
+                If PanelX < 0 Then
+                    X2 = X2 + PanelX
                 End If
-                If wg < 0 Then
-                    Y2 = Y2 + wg
+                If PanelY < 0 Then
+                    Y2 = Y2 + PanelY
                 End If
-                Ck = Ck - Panel1.Width
-                wg = wg - Panel1.Height
-                If Ck > 0 Then
-                    X2 = X2 + Ck
+                PanelX = PanelX - Panel1.Width
+                PanelY = PanelY - Panel1.Height
+                If PanelX > 0 Then
+                    X2 = X2 + PanelX
                 End If
-                If wg > 0 Then
-                    Y2 = Y2 + wg
+                If PanelY > 0 Then
+                    Y2 = Y2 + PanelY
                 End If
 
                 Panel1.AutoScrollPosition = New Point(X2, Y2)
@@ -1126,26 +1126,26 @@ Public Class Form1
     End Sub
 
     Private Sub ToolStripMenuItem8_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem8.Click
-        Call Bait(25)
+        Call ZoomTo(25)
     End Sub
 
     Private Sub ToolStripMenuItem9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem9.Click
-        Call Bait(50)
+        Call ZoomTo(50)
     End Sub
 
     Private Sub ToolStripMenuItem10_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem10.Click
-        Call Bait(75)
+        Call ZoomTo(75)
     End Sub
 
     Private Sub ToolStripMenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem11.Click
-        Call Bait(100)
+        Call ZoomTo(100)
     End Sub
 
     Private Sub ToolStripMenuItem12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem12.Click
-        Call Bait(150)
+        Call ZoomTo(150)
     End Sub
 
     Private Sub ToolStripMenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem13.Click
-        Call Bait(200)
+        Call ZoomTo(200)
     End Sub
 End Class
